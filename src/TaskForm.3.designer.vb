@@ -1,0 +1,4 @@
+Partial Class TaskForm
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,763 @@
+Partial Public Class TaskForm
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub TaskForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The window opens on the task selected in the application.
+        SelTask = NGApp.SelectedTask
+        cmbOutFileType.Items.Clear()
+        ' Index 0 is "xls" in both lists, so a stored OutFileType of 0 means the same thing
+        ' whatever the Excel version.
+        If NGApp.ExcelVersion >= 12 Then
+            cmbOutFileType.Items.Add("xls")
+            cmbOutFileType.Items.Add("xlsx")
+        Else
+            cmbOutFileType.Items.Add("xls")
+        End If
+        '*
+        '* read the TaskOfTasks ...
+        Call LoadTask()
+        '*
+        '* Set variable to the secing mode ...
+        Call LoadMode()
+    End Sub
+
+    Private Sub FirstTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstTask.Click
+        ' LoadTask refills EditTask from Task(SelTask), so pending changes must be saved before
+        ' SelTask moves.
+        Call saveTaskIfChanged()
+        SelTask = 1
+        Call LoadTask()
+        ' LoadMode runs after LoadTask so that view and run modes disable the buttons LoadTask may
+        ' have enabled.
+        Call LoadMode()
+    End Sub
+
+    Private Sub PreviousTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviousTask.Click
+        ' Task 1 is the first task, so there is nothing before it.
+        If SelTask < 2 Then Exit Sub
+        Call saveTaskIfChanged()
+        SelTask -= 1
+        Call LoadTask()
+        Call LoadMode()
+    End Sub
+
+    Private Sub NextTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NextTask.Click
+        ' With a MaxTask of 1 the application holds a single task, so navigation, new, copy and
+        ' delete do nothing.
+        If NGApp.MaxTask = 1 Then Exit Sub
+        If SelTask < NGApp.MaxTask Then
+            Call saveTaskIfChanged()
+            SelTask += 1
+            Call LoadTask()
+            Call LoadMode()
+        End If
+    End Sub
+
+    Private Sub LastTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LastTask.Click
+        If NGApp.MaxTask = 1 Then Exit Sub
+        If SelTask < NGApp.MaxTask Then
+            Call saveTaskIfChanged()
+            SelTask = NGApp.MaxTask
+            Call LoadTask()
+            Call LoadMode()
+        End If
+    End Sub
+
+    Private Sub NewTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewTask.Click
+        If NGApp.MaxTask = 1 Then Exit Sub
+        If NGApp.Tasks < NGApp.MaxTask Then
+            Call saveTaskIfChanged()
+            Call makeNewTask(False)
+        End If
+    End Sub
+
+    Private Sub DuplicateTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDuplicateTask.Click
+        If NGApp.MaxTask = 1 Then Exit Sub
+        If NGApp.Tasks < NGApp.MaxTask Then
+            Call makeNewTask(True)
+        End If
+    End Sub
+
+    Private Sub DeleteTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteTask.Click
+        ' At least one task always remains.
+        If NGApp.Tasks > 1 Then
+            Call removeTask()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Mode 0 is view, 1 is edit and 2 is run. Only edit mode enables the editing controls. Any
+    ''' other value shows a message and closes the window.
+    ''' </summary>
+    Public Sub LoadMode()
+        If NGApp.Mode = 0 Then ' View Mode
+            Me.Text = "Report Configuration - View Mode"
+
+            ckbEnabled.Enabled = False
+            btnTestTask.Enabled = False
+            txbTaskName.Enabled = False
+            gpbFBox.Enabled = False
+            FTPServerPanel.Enabled = False
+            PCDFilePanel.Enabled = False
+            PCDREadingPanel.Enabled = False
+            OutputPanel.Enabled = False
+            PostTaskPanel.Enabled = False
+            FTPPanel.Enabled = False
+            ApplyTaskModif.Enabled = False
+            btnDuplicateTask.Enabled = False
+            btnNewTask.Enabled = False
+            btnDeleteTask.Enabled = False
+        ElseIf NGApp.Mode = 1 Then  ' Edit Mode
+            Me.Text = "Report Configuration - Edit Mode"
+
+            ckbEnabled.Enabled = True
+            btnTestTask.Enabled = True
+            txbTaskName.Enabled = True
+            gpbFBox.Enabled = True
+            FTPServerPanel.Enabled = True
+            PCDFilePanel.Enabled = True
+            PCDREadingPanel.Enabled = True
+            OutputPanel.Enabled = True
+            PostTaskPanel.Enabled = True
+            FTPPanel.Enabled = True
+            ApplyTaskModif.Enabled = True
+            btnDuplicateTask.Enabled = True
+            btnNewTask.Enabled = True
+            btnDeleteTask.Enabled = True
+        ElseIf NGApp.Mode = 2 Then  ' Readin Mode
+            Me.Text = "Report Configuration - Run Mode"
+
+            ckbEnabled.Enabled = False
+            btnTestTask.Enabled = False
+            txbTaskName.Enabled = False
+            gpbFBox.Enabled = False
+            FTPServerPanel.Enabled = False
+            PCDFilePanel.Enabled = False
+            PCDREadingPanel.Enabled = False
+            OutputPanel.Enabled = False
+            PostTaskPanel.Enabled = False
+            FTPPanel.Enabled = False
+            ApplyTaskModif.Enabled = False
+            btnDuplicateTask.Enabled = False
+            btnNewTask.Enabled = False
+            btnDeleteTask.Enabled = False
+        Else
+            MsgBox("Unknown Application Mode : " & NGApp.Mode)
+            Me.Close()
+        End If
+        Call setReadingMode()
+    End Sub
+
+    Private Sub makeNewTask(ByVal duplicated As Boolean)
+        ' This repeats the callers' limit check, so Tasks never exceeds MaxTask.
+        If NGApp.Tasks >= NGApp.MaxTask Then Exit Sub
+        NGApp.Tasks += 1
+        If duplicated Then
+            Task(NGApp.Tasks) = Task(SelTask)
+            SelTask = NGApp.Tasks
+            ' The suffix is added only once, so copying a copy does not give "(copy) (copy)".
+            If Not Task(SelTask).Name.EndsWith("(copy)") Then
+                Task(SelTask).Name = Task(SelTask).Name & " (copy)"
+            End If
+        Else
+            SelTask = NGApp.Tasks
+            ' Slot 0 is the source for a new task's settings and Last values. User tasks are
+            ' numbered from 1, which is why navigation never goes below 1.
+            Task(SelTask) = Task(0)
+            Task(SelTask).Name = "New Task " & NGApp.Tasks
+        End If
+        ' IniIndex is kept equal to the slot number here and in removeTask.
+        Task(SelTask).IniIndex = SelTask
+        Last(SelTask) = Last(0)
+        Call newLogEvent("New Task created by the User.")
+
+        Call WriteTaskToFile(SelTask, 0)
+        Call tracePribeTec("Task File : " & IO.Path.GetFileName(NGApp.StartFile), "Save Task File : " & NGApp.StartFile)
+        '*
+        '* read the TaskOfTasks ...
+        Call LoadTask()
+        '*
+        '* Set variable to the secing mode ...
+        Call LoadMode()
+    End Sub
+
+    Private Sub removeTask()
+        Dim i As Integer
+        '
+        '* remiove Task ...
+        For i = SelTask To NGApp.Tasks - 1
+            Task(i) = Task(i + 1)
+            Task(i).IniIndex = i
+            Last(i) = Last(i + 1)
+        Next
+        NGApp.Tasks -= 1
+        Call newLogEvent("Task " & SelTask & " removed by the User.")
+
+        ' Deleting the last task moves the selection to the new last task.
+        If SelTask > NGApp.Tasks Then SelTask = NGApp.Tasks
+        NGApp.SelectedTask = SelTask
+        '
+        '* Save configuration file ...
+        Call WriteTaskToFile(SelTask, NGApp.Tasks)
+        '
+        '* remiove Task in ini file ...
+        Call WriteIniSection("Task" & NGApp.Tasks + 1, "")
+        '
+        '* trace it ...
+        Call tracePribeTec("Task File : " & IO.Path.GetFileName(NGApp.StartFile), "Save Task File : " & NGApp.StartFile)
+        '*
+        '* read the TaskOfTasks ...
+        Call LoadTask()
+        '*
+        '* Set variable to the saving mode ...
+        Call LoadMode()
+    End Sub
+
+    Private Sub LoadTask()
+        Dim TimeArray() As String
+        Dim i As Integer
+
+        Try
+            '
+            '* Set the StripToolBar Task zone ...
+            If NGApp.MaxTask > 1 Then
+                If SelTask < NGApp.Tasks Then
+                    NextTask.Enabled = True
+                    LastTask.Enabled = True
+                Else
+                    NextTask.Enabled = False
+                    LastTask.Enabled = False
+                End If
+                If SelTask > 1 Then
+                    PreviousTask.Enabled = True
+                    FirstTask.Enabled = True
+                Else
+                    PreviousTask.Enabled = False
+                    FirstTask.Enabled = False
+                End If
+                If NGApp.Tasks < NGApp.MaxTask Then
+                    btnNewTask.Enabled = True
+                    btnDuplicateTask.Enabled = True
+                Else
+                    btnNewTask.Enabled = False
+                    btnDuplicateTask.Enabled = False
+                End If
+                If NGApp.Tasks > 1 Then
+                    btnDeleteTask.Enabled = True
+                Else
+                    btnDeleteTask.Enabled = False
+                End If
+            Else
+                FirstTask.Enabled = False
+                PreviousTask.Enabled = False
+                NextTask.Enabled = False
+                LastTask.Enabled = False
+                btnNewTask.Enabled = False
+                btnDuplicateTask.Enabled = False
+                btnDeleteTask.Enabled = False
+            End If
+            TaskOfTasks.Enabled = True
+            ApplyTaskModif.Enabled = True
+            CloseTask.Enabled = True
+            TaskOfTasks.Text = "Task " & SelTask & " of " & NGApp.Tasks
+            EditTask = Task(SelTask)
+            EditLast = Last(SelTask)
+            ' LoadingTask stays True while the controls are filled, so the change handlers below
+            ' skip NextReportTime for each control. The Finally block clears it and runs
+            ' NextReportTime once, even after an error.
+            LoadingTask = True
+            '
+            '* Load Task parameters ...
+            txbTaskName.Text = EditTask.Name
+            '
+            '* Load Task/Backup parameters ...
+            txbLocalDir.Enabled = False
+            cmdLocalDirBrowse.Enabled = False
+            ckbExtendBackup.Enabled = False
+            ' These are cleared first so that checking them later fires their CheckedChanged
+            ' handlers, which set the dependent controls. A checkbox set to the value it already
+            ' has raises no event.
+            ckbOutFileCSVName.Checked = False
+            ckbOutFileUseTemplate.Checked = False
+            txbOutFileTemplate.Enabled = False
+            btnBrowseTemplate.Enabled = False
+            btnEditTemplate.Enabled = False
+            rbtHorizontal.Checked = False
+            rbtVertical.Checked = False
+            lblFTPStatus.Text = ""
+
+            '
+            '* Load Task/FBox parameters ...
+            If EditTask.FBoxType = 0 Then
+                rbtHDLog.Checked = True
+            Else
+                rbtLogToFile.Checked = True
+            End If
+            ckbEnabled.Checked = CBool(EditTask.Enabled)
+            ckbSynchro.Checked = CBool(EditTask.ReadSynchro)
+            '
+            '* Load Task/FTP Server Parameters ...
+            txbFTPServer.Text = EditTask.FTPServer
+            txbUserName.Text = EditTask.FTPUser
+            txbPassword.Text = EditTask.FTPPassword
+            txbServerDir.Text = EditTask.FTPDirectory
+            If EditTask.FTPPassivMode = 1 Then
+                ckbFTPPassiveMode.Checked = True
+            Else
+                ckbFTPPassiveMode.Checked = False
+            End If
+            '
+            '* Load Task/HD Log Paramaters ...
+            cmbHDLogInterval.SelectedIndex = EditTask.HDLogInterval
+            ckbFullReport.Checked = CBool(EditTask.HDLogFullReport)
+            txbMaxFiles.Text = EditTask.HDLogMaxFiles
+            '
+            '* Load Task/PCD Datfile Parameters ...
+            txbFileName.Text = EditTask.DatFileName
+            cmbFileExtended.SelectedIndex = CInt(EditTask.DatFileExtended)
+            ' A stored extension that is not in the list is appended and selected, so the saved
+            ' value is still shown.
+            cmbFileExtension.SelectedIndex = -1
+            For i = 0 To cmbFileExtension.Items.Count - 1
+                If cmbFileExtension.Items.Item(i).ToString.CompareTo(EditTask.DatFileExtension) = 0 Then
+                    cmbFileExtension.SelectedIndex = CInt(i)
+                    Exit For
+                End If
+            Next i
+            If cmbFileExtension.SelectedIndex < 0 Then
+                cmbFileExtension.Items.Add(EditTask.DatFileExtension)
+                cmbFileExtension.SelectedIndex = cmbFileExtension.Items.Count - 1
+            End If
+            cmbSeparator.SelectedIndex = EditTask.DatFileSeparator
+            ckbMakeBackup.Checked = CBool(EditTask.DatFileBackup)
+            txbLocalDir.Text = EditTask.DatFileBackupDir
+            ckbRemoveFile.Checked = CBool(EditTask.DatFileRemove)
+            ckbExtendBackup.Checked = CBool(EditTask.DatFileExtendBackup)
+
+            ' Setting the unit rebuilds cmbInterval's items and selects item 0, so the interval
+            ' has to be matched after this line. If no item matches ReportInterval, the selection
+            ' the unit handler left in place stays.
+            cmbIntervalUnit.SelectedIndex = EditTask.ReportIntervalUnit
+            cmbFileExtended.SelectedIndex = EditTask.DatFileExtended
+
+            For i = 0 To cmbInterval.Items.Count - 1
+                If CInt(Val(cmbInterval.Items.Item(i).ToString)) = EditTask.ReportInterval Then
+                    cmbInterval.SelectedIndex = i
+                    Exit For
+                End If
+            Next i
+            ' An empty output name forces OutFileCSVName to 1, which checks ckbOutFileCSVName
+            ' below and so disables the name box.
+            If EditTask.OutFileName.Length = 0 Then
+                EditTask.OutFileCSVName = 1
+            End If
+            '*
+            '*  Load output data file informations ...
+            ckbOutFileCSVName.Checked = CBool(EditTask.OutFileCSVName)
+            txbOutFileName.Text = EditTask.OutFileName
+            cmbOutFileExtended.SelectedIndex = EditTask.OutFileExtended
+            ' The stored type index is clamped to the types offered at load. With Excel below
+            ' version 12 only "xls" is listed, so a stored 1 (xlsx) becomes 0.
+            If EditTask.OutFileType >= cmbOutFileType.Items.Count Then EditTask.OutFileType = cmbOutFileType.Items.Count - 1
+            cmbOutFileType.SelectedIndex = EditTask.OutFileType
+            txbOutFileSheet.Text = EditTask.OutFileSheet
+            txbOutFileCell.Text = EditTask.OutFileStartCell
+            If EditTask.OutFileOrientation = 0 Then
+                rbtVertical.Checked = True
+            Else
+                rbtHorizontal.Checked = True
+            End If
+            txbOutFileDir.Text = EditTask.OutFileDirectory
+            ckbOutFileUseTemplate.Checked = CBool(EditTask.OutFileUseTemplate)
+            txbOutFileTemplate.Text = EditTask.OutFileTemplate
+            ckbOpenReport.Checked = CBool(EditTask.OpenOutFile)
+            ckbExportAsPDF.Checked = CBool(EditTask.OutFileExportAsPDF)
+            '*  Load synchro and first time reading ...
+            cmbSynchroMonth.SelectedIndex = EditTask.SynchroMonth - 1
+            cmbSynchroWeek.SelectedIndex = EditTask.SynchroWeek
+            txbSynchroDay.Text = EditTask.SynchroDay
+            ' SynchroTime is split on ":". Missing parts leave their boxes unchanged: "06:30" sets
+            ' hour and minute, and the second box keeps its text.
+            TimeArray = EditTask.SynchroTime.Split(CChar(":"))
+            If TimeArray.Length > 0 Then txbSynchroHour.Text = TimeArray(0)
+            If TimeArray.Length > 1 Then txbSynchroMinute.Text = TimeArray(1)
+            If TimeArray.Length > 2 Then txbSynchroSecond.Text = TimeArray(2)
+            '
+            '*   Last HDLogFullRead found in .ini file ...
+            TimeArray = EditTask.HDLogReadTime.Split(CChar(":"))
+            If TimeArray.Length > 0 Then txbHDHour.Text = TimeArray(0)
+            If TimeArray.Length > 1 Then txbHDMinute.Text = TimeArray(1)
+            If TimeArray.Length > 2 Then txbHDSecond.Text = TimeArray(2)
+            '
+            '*  Post Task configuration ...
+            ckbPostTaskCall.Checked = CBool(EditTask.PostTaskEnabled)
+            txbPostTaskExe.Text = EditTask.PostTaskExecutable
+            txbPostTaskArg.Text = EditTask.PostTaskArguments
+
+        Catch ex As Exception
+            ' Load errors are shown in a message box and not raised, and the Finally block still
+            ' runs.
+            MsgBox("LoadTask " & SelTask & " Function Error : " & ex.Message)
+        Finally
+            LoadingTask = False
+            Call NextReportTime()
+        End Try
+    End Sub
+
+    Private Sub cmbIntervalUnit_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbIntervalUnit.SelectedIndexChanged
+        Select Case cmbIntervalUnit.SelectedIndex
+            Case 0 ' Minute
+                cmbInterval.Items.Clear()
+                cmbInterval.Items.Add("1")
+                cmbInterval.Items.Add("2")
+                cmbInterval.Items.Add("3")
+                cmbInterval.Items.Add("4")
+                cmbInterval.Items.Add("5")
+                cmbInterval.Items.Add("6")
+                cmbInterval.Items.Add("10")
+                cmbInterval.Items.Add("12")
+                cmbInterval.Items.Add("15")
+                cmbInterval.Items.Add("20")
+                cmbInterval.Items.Add("30")
+                cmbInterval.SelectedIndex = 0
+            Case 1 ' Hour
+                cmbInterval.Items.Clear()
+                cmbInterval.Items.Add("1")
+                cmbInterval.Items.Add("2")
+                cmbInterval.Items.Add("3")
+                cmbInterval.Items.Add("4")
+                cmbInterval.Items.Add("6")
+                cmbInterval.Items.Add("8")
+                cmbInterval.Items.Add("12")
+                cmbInterval.SelectedIndex = 0
+            Case 2 ' Day
+                cmbInterval.Items.Clear()
+                cmbInterval.Items.Add("1")
+                cmbInterval.SelectedIndex = 0
+            Case 3 ' Week
+                cmbInterval.Items.Clear()
+                cmbInterval.Items.Add("1")
+                cmbInterval.SelectedIndex = 0
+            Case 4 ' Month
+                cmbInterval.Items.Clear()
+                cmbInterval.Items.Add("1")
+                cmbInterval.Items.Add("2")
+                cmbInterval.Items.Add("3")
+                cmbInterval.Items.Add("4")
+                cmbInterval.Items.Add("6")
+                cmbInterval.Items.Add("12")
+                cmbInterval.SelectedIndex = 0
+        End Select
+        If LoadingTask Then Exit Sub ' Only if LoadTask
+
+        Call NextReportTime()
+    End Sub
+
+    Private Sub cmbInterval_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbInterval.SelectedIndexChanged
+        Select Case cmbIntervalUnit.SelectedIndex
+            Case 0
+                cmbSynchroMonth.Visible = False
+                cmbSynchroWeek.Visible = False
+                lblSynchroDay.Visible = False
+                txbSynchroDay.Visible = False
+                txbSynchroHour.Enabled = False
+                txbSynchroSecond.Enabled = True
+                ' Index 0 is the first interval in the list (1 minute or 1 hour). At that index
+                ' the next larger time part cannot be set; from index 1 on it can.
+                If cmbInterval.SelectedIndex < 1 Then
+                    txbSynchroMinute.Enabled = False
+                Else
+                    txbSynchroMinute.Enabled = True
+                End If
+            Case 1
+                cmbSynchroMonth.Visible = False
+                cmbSynchroWeek.Visible = False
+                lblSynchroDay.Visible = False
+                txbSynchroDay.Visible = False
+                txbSynchroMinute.Enabled = True
+                txbSynchroSecond.Enabled = True
+                If cmbInterval.SelectedIndex < 1 Then
+                    txbSynchroHour.Enabled = False
+                Else
+                    txbSynchroHour.Enabled = True
+                End If
+            Case 2
+                cmbSynchroMonth.Visible = False
+                cmbSynchroWeek.Visible = False
+                txbSynchroHour.Enabled = True
+                txbSynchroMinute.Enabled = True
+                txbSynchroSecond.Enabled = True
+                ' A daily interval above the first item shows the day box. A single-day interval
+                ' hides it.
+                If cmbInterval.SelectedIndex < 1 Then
+                    lblSynchroDay.Visible = False
+                    txbSynchroDay.Visible = False
+                Else
+                    lblSynchroDay.Visible = True
+                    txbSynchroDay.Visible = True
+                End If
+            Case 3
+                cmbSynchroMonth.Visible = False
+                lblSynchroDay.Visible = False
+                txbSynchroDay.Visible = False
+                txbSynchroHour.Enabled = True
+                txbSynchroMinute.Enabled = True
+                txbSynchroSecond.Enabled = True
+                cmbSynchroWeek.Visible = True
+            Case 4
+                cmbSynchroWeek.Visible = False
+                lblSynchroDay.Visible = True
+                txbSynchroDay.Visible = True
+                txbSynchroHour.Enabled = True
+                txbSynchroMinute.Enabled = True
+                txbSynchroSecond.Enabled = True
+                ' A monthly interval above the first item shows the month choice.
+                If cmbInterval.SelectedIndex < 1 Then
+                    cmbSynchroMonth.Visible = False
+                Else
+                    cmbSynchroMonth.Visible = True
+                End If
+        End Select
+        If LoadingTask Then Exit Sub ' Only if LoadTask
+        '
+        '* Compute the next reading times
+        Call NextReportTime()
+    End Sub
+
+    Private Sub NextReportTime()
+        If LoadingTask Then Exit Sub
+        ' No read-time preview is computed in single-shot mode.
+        If NGApp.SingleShot <> 0 Then Exit Sub
+        If cmbIntervalUnit.SelectedIndex < 0 Then Exit Sub
+        If cmbInterval.SelectedIndex < 0 Then Exit Sub
+
+        EditTask.ReportIntervalUnit = cmbIntervalUnit.SelectedIndex
+        ' The item text is the interval number, so "12" gives 12. The unit index says whether that
+        ' is minutes, hours, days, weeks or months.
+        EditTask.ReportInterval = CInt(Val(cmbInterval.SelectedItem))
+        ' synchronize reading ...
+        If txbSynchroHour.Text.Length = 0 Or Val(txbSynchroHour.Text) = 0 Then txbSynchroHour.Text = "00"
+        If txbSynchroMinute.Text.Length = 0 Or Val(txbSynchroMinute.Text) = 0 Then txbSynchroMinute.Text = "00"
+        If txbSynchroSecond.Text.Length = 0 Or Val(txbSynchroSecond.Text) = 0 Then txbSynchroSecond.Text = "00"
+        EditTask.SynchroTime = txbSynchroHour.Text & ":" & txbSynchroMinute.Text & ":" & txbSynchroSecond.Text
+        ' The synchro day is at least 1. An empty box, "0" or a negative value becomes "1".
+        If txbSynchroDay.Text.Length = 0 Or Val(txbSynchroDay.Text) < 1 Then txbSynchroDay.Text = "1"
+        EditTask.SynchroDay = CInt(Val(txbSynchroDay.Text))
+        EditTask.SynchroWeek = cmbSynchroWeek.SelectedIndex
+        If cmbSynchroMonth.SelectedIndex < 0 Then cmbSynchroMonth.SelectedIndex = 0
+        EditTask.SynchroMonth = CInt(cmbSynchroMonth.SelectedIndex)
+        EditTask.ReadSynchro = Convert.ToInt32(ckbSynchro.Checked)
+        EditTask.HDLogFullReport = Convert.ToInt32(ckbFullReport.Checked)
+
+        ' reading on Power On
+        NextSyncTime = setNextReadTime(EditTask, EditLast)
+        ' NextAsyncTime is the starting point of the preview. FuturAsyncTime is the cursor that
+        ' btnNextRead advances and btnPrevRead resets.
+        NextAsyncTime = EditLast.SyncRead
+        FuturAsyncTime = NextAsyncTime
+
+        If NextAsyncTime.Date = "#00:00:00#" Then
+            txbNextSyncReading.Text = ""
+        Else
+            If NextAsyncTime.Date = Now.Date Then
+                txbNextSyncReading.Text = "Today at : " & Format(NextAsyncTime, "HH:mm:ss")
+            Else
+                txbNextSyncReading.Text = Format(NextAsyncTime, "dd.MM.yyyy - HH:mm:ss")
+            End If
+        End If
+        '
+        '*   Last HDLogFullRead last save found in .ini file ...
+        If gpbHDLog.Visible Then
+            txbHDLogNext.Text = Format(EditLast.HDLogFullRead, "dd.MM.yyyy - HH:mm:ss")
+        End If
+        '
+        '*   Enabling button
+        btnNextRead.Enabled = True
+        ' The cursor is at the start, so there is nothing to go back to.
+        btnPrevRead.Enabled = False
+    End Sub
+
+    Private Sub btnNextRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNextRead.Click
+        Dim imonth As Integer
+        Dim addMonth As Boolean = False
+        '
+        '*   Computes next reading time ...
+        If EditTask.FBoxType = 0 AndAlso ckbFullReport.Checked Then
+            ' Remote FBox HD Log configuration ...
+            If cmbHDLogInterval.SelectedIndex = 0 Then
+                ' HD log interval index 0 is daily, 1 is weekly, and anything else is monthly.
+                FuturAsyncTime = FuturAsyncTime.AddDays(1)
+            ElseIf cmbHDLogInterval.SelectedIndex = 1 Then
+                FuturAsyncTime = FuturAsyncTime.AddDays(7)
+            Else ' logging by Month ...
+                ' Monthly HD log: jump 28 days, then step forward day by day to the 1st of a
+                ' month, keeping the time of day. From the 1st of January this gives the 29th,
+                ' then the 1st of February.
+                FuturAsyncTime = FuturAsyncTime.AddDays(28)
+                While FuturAsyncTime.Day > 1
+                    FuturAsyncTime = FuturAsyncTime.AddDays(1)
+                End While
+            End If
+        Else
+            ' PCD File data acquisition reading configuration ...
+            m_ReadInt = EditTask.ReportInterval
+            If cmbIntervalUnit.SelectedIndex = 0 Then
+                FuturAsyncTime = FuturAsyncTime.AddMinutes(m_ReadInt)
+            ElseIf cmbIntervalUnit.SelectedIndex = 1 Then
+                FuturAsyncTime = FuturAsyncTime.AddHours(m_ReadInt)
+            ElseIf cmbIntervalUnit.SelectedIndex = 2 Then
+                FuturAsyncTime = FuturAsyncTime.AddDays(m_ReadInt)
+            ElseIf cmbIntervalUnit.SelectedIndex = 3 Then
+                ' The week unit adds the interval times 7 days, so an interval of 1 adds 7 days.
+                FuturAsyncTime = FuturAsyncTime.AddDays(m_ReadInt * 7)
+            ElseIf cmbIntervalUnit.SelectedIndex = 4 Then ' Mmonth...
+                ' save in addmonth the last day of the month condition.
+                If FuturAsyncTime.Day = Globalization.CultureInfo.CurrentCulture.Calendar.GetDaysInMonth(FuturAsyncTime.Year, FuturAsyncTime.Month) Then
+                    addMonth = True
+                End If
+                FuturAsyncTime = FuturAsyncTime.AddMonths(m_ReadInt)
+                ' set the next read time to the last day of the month.
+                If addMonth Then
+                    imonth = Globalization.CultureInfo.CurrentCulture.Calendar.GetDaysInMonth(FuturAsyncTime.Year, FuturAsyncTime.Month)
+                    If FuturAsyncTime.Day < imonth Then
+                        FuturAsyncTime = FuturAsyncTime.AddDays(imonth - FuturAsyncTime.Day)
+                    End If
+                End If
+            End If
+        End If
+        '
+        '*   Display next reading time ...
+        If FuturAsyncTime.Date = Now.Date Then
+            txbNextSyncReading.Text = "Today at : " & Format(FuturAsyncTime, "HH:mm:ss")
+        Else
+            txbNextSyncReading.Text = Format(FuturAsyncTime, "dd.MM.yyyy - HH:mm:ss")
+        End If
+        btnPrevRead.Enabled = True
+    End Sub
+
+    Private Sub btnPrevRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrevRead.Click
+        ' This returns to the first computed read time rather than stepping back one interval.
+        FuturAsyncTime = NextAsyncTime
+        If FuturAsyncTime.Date = Now.Date Then
+            txbNextSyncReading.Text = "Today at : " & Format(FuturAsyncTime, "HH:mm:ss")
+        Else
+            txbNextSyncReading.Text = Format(FuturAsyncTime, "dd.MM.yyyy - HH:mm:ss")
+        End If
+    End Sub
+
+    Private Sub ckbFullReport_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbFullReport.CheckedChanged
+        If LoadingTask Then Exit Sub ' Only if LoadTask
+        EditTask.HDLogFullReport = Convert.ToInt32(ckbFullReport.Checked)
+        '*
+        '* Set the application, task and report variables according to the reading configuration ...
+        Call setReadingMode()
+        If NGApp.SingleShot <> 0 Then
+            lblNotOnlyFullReport.Visible = False
+        Else
+            ' The hint is shown only while full report is unchecked, and never in single-shot
+            ' mode.
+            lblNotOnlyFullReport.Visible = Not ckbFullReport.Checked
+        End If
+    End Sub
+
+    Private Sub ckbMakeBackup_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbMakeBackup.CheckedChanged
+        ' The backup directory and extended backup options apply only while backup is on.
+        If ckbMakeBackup.Checked Then
+            txbLocalDir.Enabled = True
+            cmdLocalDirBrowse.Enabled = True
+            ckbExtendBackup.Enabled = True
+        Else
+            txbLocalDir.Enabled = False
+            cmdLocalDirBrowse.Enabled = False
+            ckbExtendBackup.Enabled = False
+        End If
+    End Sub
+
+    Private Sub cmdLocalDirBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLocalDirBrowse.Click
+        Dim fbBrowse As New FolderBrowserDialog
+        ' The dialog starts at the current directory, or at the application directory when the box
+        ' is empty.
+        If txbLocalDir.Text.Length > 0 Then
+            fbBrowse.SelectedPath = txbLocalDir.Text
+        Else
+            fbBrowse.SelectedPath = NGApp.Directory
+        End If
+        fbBrowse.Description = "Select a Backup Directory :"
+        fbBrowse.ShowDialog()
+        txbLocalDir.Text = fbBrowse.SelectedPath
+    End Sub
+
+    Private Sub setCSVFileType()
+        ' FBoxType 0 is the HD log source: it shows full-report, max-files and log-interval
+        ' controls and hides the file removal and extended backup options. Any other value is the
+        ' PCD file source, which shows the reverse set.
+        If EditTask.FBoxType = 0 Then
+            ckbFullReport.Visible = True
+            If NGApp.SingleShot <> 0 Then
+                lblNotOnlyFullReport.Visible = False
+            Else
+                lblNotOnlyFullReport.Visible = Not ckbFullReport.Checked
+            End If
+            ckbRemoveFile.Visible = False
+            ckbExtendBackup.Visible = False
+            lblMaxFiles.Visible = True
+            txbMaxFiles.Visible = True
+            lblExtend.Text = "Created File :"
+            cmbHDLogInterval.Visible = True
+            cmbFileExtended.Visible = False
+            lblOutFileName.Visible = False
+            ckbOutFileCSVName.Visible = True
+            lblFileSheet.Text = "Output File Sheet :"
+        Else
+            ckbFullReport.Visible = False
+            lblNotOnlyFullReport.Visible = False
+            ckbRemoveFile.Visible = True
+            ckbExtendBackup.Visible = True
+            lblMaxFiles.Visible = False
+            txbMaxFiles.Visible = False
+            lblExtend.Text = "Extended Name :"
+            cmbHDLogInterval.Visible = False
+            cmbFileExtended.Visible = True
+            lblOutFileName.Visible = False
+            ckbOutFileCSVName.Visible = True
+            lblFileSheet.Text = "Output File Sheet :"
+        End If
+        ' The open-report option is offered only when SingleShot is exactly 1.
+        If NGApp.SingleShot = 1 Then
+            ckbOpenReport.Visible = True
+        Else
+            ckbOpenReport.Visible = False
+        End If
+    End Sub
+
+    Private Sub ckbOutFileCSVName_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbOutFileCSVName.CheckedChanged
+        ' While the CSV-name option is checked, the output name cannot be typed.
+        txbOutFileName.Enabled = Not ckbOutFileCSVName.Checked
+    End Sub
+
+    Private Sub ckbOutFileUseTemplate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbOutFileUseTemplate.CheckedChanged
+        txbOutFileTemplate.Enabled = ckbOutFileUseTemplate.Checked
+        btnBrowseTemplate.Enabled = ckbOutFileUseTemplate.Checked
+        btnEditTemplate.Enabled = ckbOutFileUseTemplate.Checked
+        ' While a template is used, the file type cannot be chosen and the template controls are
+        ' enabled.
+        cmbOutFileType.Enabled = Not ckbOutFileUseTemplate.Checked
+
+    End Sub
+
+    Private Sub btnBrowseOutDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseOutDir.Click
+        Dim fbBrowse As New FolderBrowserDialog
+        If txbOutFileDir.Text.Length > 0 Then
+            fbBrowse.SelectedPath = txbOutFileDir.Text
+        Else
+            fbBrowse.SelectedPath = NGApp.Directory
+        End If
+        fbBrowse.Description = "Select a Output Directory :"
+        fbBrowse.ShowDialog()
+        txbOutFileDir.Text = fbBrowse.SelectedPath
+    End Sub
+End Class
