@@ -549,7 +549,8 @@ Partial Public Class TaskForm
         EditTask.SynchroDay = CInt(Val(txbSynchroDay.Text))
         EditTask.SynchroWeek = cmbSynchroWeek.SelectedIndex
         If cmbSynchroMonth.SelectedIndex < 0 Then cmbSynchroMonth.SelectedIndex = 0
-        EditTask.SynchroMonth = CInt(cmbSynchroMonth.SelectedIndex)
+        ' The month is stored from 1 (January), as LoadTask reads it.
+        EditTask.SynchroMonth = CInt(cmbSynchroMonth.SelectedIndex) + 1
         EditTask.ReadSynchro = Convert.ToInt32(ckbSynchro.Checked)
         EditTask.HDLogFullReport = Convert.ToInt32(ckbFullReport.Checked)
 
@@ -759,5 +760,260 @@ Partial Public Class TaskForm
         fbBrowse.Description = "Select a Output Directory :"
         fbBrowse.ShowDialog()
         txbOutFileDir.Text = fbBrowse.SelectedPath
+    End Sub
+
+    ''' <summary>
+    ''' In edit mode, reads every control into EditTask, the reverse of LoadTask, and stores and writes
+    ''' the task where it or its Last values changed. View and run modes save nothing.
+    ''' </summary>
+    Private Sub saveTaskIfChanged()
+        If NGApp.Mode <> 1 Then Exit Sub
+        '
+        '* Task and FBox parameters ...
+        If rbtHDLog.Checked Then EditTask.FBoxType = 0 Else EditTask.FBoxType = 1
+        EditTask.Enabled = Convert.ToInt32(ckbEnabled.Checked)
+        EditTask.Name = txbTaskName.Text
+        '
+        '* FTP Server Parameters ...
+        EditTask.FTPServer = txbFTPServer.Text
+        EditTask.FTPUser = txbUserName.Text
+        EditTask.FTPPassword = txbPassword.Text
+        EditTask.FTPDirectory = txbServerDir.Text
+        EditTask.FTPPassivMode = Convert.ToInt32(ckbFTPPassiveMode.Checked)
+        '
+        '* HD Log Paramaters ...
+        EditTask.HDLogInterval = cmbHDLogInterval.SelectedIndex
+        EditTask.HDLogFullReport = Convert.ToInt32(ckbFullReport.Checked)
+        EditTask.HDLogMaxFiles = CInt(Val(txbMaxFiles.Text))
+        EditTask.HDLogReadTime = txbHDHour.Text & ":" & txbHDMinute.Text & ":" & txbHDSecond.Text
+        '
+        '* PCD Datfile Parameters ...
+        EditTask.DatFileName = txbFileName.Text
+        EditTask.DatFileExtended = cmbFileExtended.SelectedIndex
+        EditTask.DatFileExtension = cmbFileExtension.Text
+        EditTask.DatFileSeparator = cmbSeparator.SelectedIndex
+        EditTask.DatFileBackup = Convert.ToInt32(ckbMakeBackup.Checked)
+        EditTask.DatFileBackupDir = txbLocalDir.Text
+        EditTask.DatFileRemove = Convert.ToInt32(ckbRemoveFile.Checked)
+        EditTask.DatFileExtendBackup = Convert.ToInt32(ckbExtendBackup.Checked)
+        '
+        '* Reading interval and synchro ...
+        EditTask.ReportIntervalUnit = cmbIntervalUnit.SelectedIndex
+        EditTask.ReportInterval = CInt(Val(cmbInterval.Text))
+        EditTask.ReadSynchro = Convert.ToInt32(ckbSynchro.Checked)
+        EditTask.SynchroTime = txbSynchroHour.Text & ":" & txbSynchroMinute.Text & ":" & txbSynchroSecond.Text
+        EditTask.SynchroDay = CInt(Val(txbSynchroDay.Text))
+        EditTask.SynchroWeek = cmbSynchroWeek.SelectedIndex
+        EditTask.SynchroMonth = cmbSynchroMonth.SelectedIndex + 1
+        '
+        '* Output file ...
+        EditTask.OutFileCSVName = Convert.ToInt32(ckbOutFileCSVName.Checked)
+        EditTask.OutFileName = txbOutFileName.Text
+        EditTask.OutFileExtended = cmbOutFileExtended.SelectedIndex
+        EditTask.OutFileType = cmbOutFileType.SelectedIndex
+        EditTask.OutFileSheet = txbOutFileSheet.Text
+        EditTask.OutFileStartCell = txbOutFileCell.Text
+        If rbtVertical.Checked Then EditTask.OutFileOrientation = 0 Else EditTask.OutFileOrientation = 1
+        EditTask.OutFileDirectory = txbOutFileDir.Text
+        EditTask.OutFileUseTemplate = Convert.ToInt32(ckbOutFileUseTemplate.Checked)
+        EditTask.OutFileTemplate = txbOutFileTemplate.Text
+        EditTask.OpenOutFile = Convert.ToInt32(ckbOpenReport.Checked)
+        EditTask.OutFileExportAsPDF = Convert.ToInt32(ckbExportAsPDF.Checked)
+        '
+        '* Post Task configuration ...
+        EditTask.PostTaskEnabled = Convert.ToInt32(ckbPostTaskCall.Checked)
+        EditTask.PostTaskExecutable = txbPostTaskExe.Text
+        EditTask.PostTaskArguments = txbPostTaskArg.Text
+
+        If Not EditTask.Equals(Task(SelTask)) OrElse Not EditLast.Equals(Last(SelTask)) Then
+            Task(SelTask) = EditTask
+            Last(SelTask) = EditLast
+            Call WriteTaskToFile(SelTask, 0)
+            Call newLogEvent("Task " & SelTask & " modified by the User.")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Set the application, task and report variables according to the reading configuration: the
+    ''' reading mode (0 HD Log full report only, 1 HD Log, 2 Log to File), the controls of the FBox
+    ''' type and the description of what is read, and when.
+    ''' </summary>
+    Private Sub setReadingMode()
+        Dim sWhen As String
+
+        If EditTask.FBoxType <> 0 Then
+            m_ReadMode = 2
+        ElseIf EditTask.HDLogFullReport <> 0 Then
+            m_ReadMode = 0
+        Else
+            m_ReadMode = 1
+        End If
+        Call setCSVFileType()
+        gpbHDLog.Visible = (EditTask.FBoxType = 0)
+
+        If ckbSynchro.Checked Then
+            sWhen = "every " & cmbInterval.Text & " " & cmbIntervalUnit.Text & " from the last reading"
+        Else
+            sWhen = "every " & cmbInterval.Text & " " & cmbIntervalUnit.Text & ", synchronized at " & EditTask.SynchroTime
+        End If
+        Select Case m_ReadMode
+            Case 0
+                lblAppTypeText.Text = "HD Log : the PCD's HD log is read as full reports"
+                lblReadingMode.Text = "A full report is read " & cmbHDLogInterval.Text & " at " & EditTask.HDLogReadTime & "."
+            Case 1
+                lblAppTypeText.Text = "HD Log : the PCD's HD log is read"
+                lblReadingMode.Text = "The HD log is read " & sWhen & ", and a full report " & cmbHDLogInterval.Text & " at " & EditTask.HDLogReadTime & "."
+            Case Else
+                lblAppTypeText.Text = "Log to File : the PCD's data files are read"
+                lblReadingMode.Text = "The files " & EditTask.DatFileName & "*." & EditTask.DatFileExtension & " are read " & sWhen & "."
+        End Select
+    End Sub
+
+    Private Sub ApplyTaskModif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyTaskModif.Click
+        Call saveTaskIfChanged()
+        Call LoadTask()
+        Call LoadMode()
+    End Sub
+
+    Private Sub CloseTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseTask.Click
+        Call saveTaskIfChanged()
+        Me.Close()
+    End Sub
+
+    Private Sub rbtFBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtHDLog.CheckedChanged, rbtLogToFile.CheckedChanged
+        If rbtHDLog.Checked Then EditTask.FBoxType = 0 Else EditTask.FBoxType = 1
+        Call setReadingMode()
+    End Sub
+
+    Private Sub Synchro_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbSynchro.CheckedChanged, cmbHDLogInterval.SelectedIndexChanged, cmbSynchroMonth.SelectedIndexChanged, cmbSynchroWeek.SelectedIndexChanged
+        If LoadingTask Then Exit Sub ' Only if LoadTask
+        EditTask.HDLogInterval = cmbHDLogInterval.SelectedIndex
+        Call NextReportTime()
+    End Sub
+
+    ' The form's OpenFileDialog picks a file into the box, starting at the box's current file.
+    Private Sub browseFile(ByVal txbFile As TextBox, ByVal sFilter As String)
+        OpenFileDialog.Filter = sFilter
+        OpenFileDialog.FileName = IO.Path.GetFileName(txbFile.Text)
+        If txbFile.Text.Length > 0 Then OpenFileDialog.InitialDirectory = IO.Path.GetDirectoryName(IO.Path.GetFullPath(txbFile.Text))
+        If OpenFileDialog.ShowDialog() = DialogResult.OK Then txbFile.Text = OpenFileDialog.FileName
+    End Sub
+
+    Private Sub btnBrowseTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseTemplate.Click
+        Call browseFile(txbOutFileTemplate, "Excel Files (*.xls;*.xlsx)|*.xls;*.xlsx|All Files (*.*)|*.*")
+    End Sub
+
+    Private Sub btnBrowseCallExecutable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseCallExecutable.Click
+        Call browseFile(txbPostTaskExe, "All Files (*.*)|*.*")
+    End Sub
+
+    Private Sub btnEditTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditTemplate.Click
+        Call StartForm.viewLastReport(txbOutFileTemplate.Text)
+    End Sub
+
+    ''' <summary>A request for a file (or, with "", the directory) of the FTP server in the m_FTP fields.</summary>
+    Private Function ftpRequest(ByVal sFile As String, ByVal sMethod As String) As Net.FtpWebRequest
+        Dim sDir As String = m_FTPDirectory.Trim("/"c)
+        If sDir.Length > 0 Then sDir &= "/"
+        Dim Request As Net.FtpWebRequest = CType(Net.WebRequest.Create("ftp://" & m_FTPServer & "/" & sDir & sFile), Net.FtpWebRequest)
+        Request.Method = sMethod
+        Request.Credentials = New Net.NetworkCredential(m_FTPUser, m_FTPPassword)
+        Request.UsePassive = ckbFTPPassiveMode.Checked
+        Return Request
+    End Function
+
+    ''' <summary>The files of the FTP directory with the extension m_FTPExtension ("*" all).</summary>
+    Private Function ftpFileList() As List(Of String)
+        Dim Files As New List(Of String)
+        Using Response As Net.WebResponse = ftpRequest("", Net.WebRequestMethods.Ftp.ListDirectory).GetResponse(),
+              Reader As New IO.StreamReader(Response.GetResponseStream())
+            While Not Reader.EndOfStream
+                Dim sFile As String = IO.Path.GetFileName(Reader.ReadLine())
+                If m_FTPExtension = "*" OrElse String.Equals(IO.Path.GetExtension(sFile), "." & m_FTPExtension, StringComparison.OrdinalIgnoreCase) Then Files.Add(sFile)
+            End While
+        End Using
+        Return Files
+    End Function
+
+    Private Sub setFTPFields()
+        m_FTPServer = txbFTPServer.Text
+        m_FTPUser = txbUserName.Text
+        m_FTPPassword = txbPassword.Text
+        m_FTPDirectory = txbServerDir.Text
+        m_FTPExtension = cmbFileExtension.Text
+        m_FTPError = ""
+    End Sub
+
+    Private Sub cmdFTPScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFTPScan.Click
+        Call setFTPFields()
+        tbcCSVRead.SelectedTab = tabFTPStatus
+        Try
+            For Each sFile As String In ftpFileList()
+                lsbFTPStatus.Items.Add(sFile)
+            Next
+            lblFTPStatus.Text = "FTP Test OK : " & m_FTPServer & "/" & m_FTPDirectory
+        Catch ex As Exception
+            m_FTPError = ex.Message
+            lblFTPStatus.Text = "FTP Test Failed : " & m_FTPError
+        End Try
+    End Sub
+
+    Private Sub btnDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDefault.Click
+        txbUserName.Text = Task(0).FTPUser
+        txbPassword.Text = Task(0).FTPPassword
+    End Sub
+
+    Private Sub btnClearFTPTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearFTPTest.Click
+        lsbFTPStatus.Items.Clear()
+        lblFTPStatus.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Saves the task, then runs it once: each PCD file of the FTP directory named DatFileName... with
+    ''' the extension DatFileExtension is downloaded into the download directory (and removed from
+    ''' the server where a Log to File task says so) and written into its report.
+    ''' </summary>
+    Private Sub btnTestTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestTask.Click
+        Dim TK As ReportFunctions.NG_Task
+        Dim sLocalFile As String
+        Dim nFiles As Integer = 0
+
+        Call saveTaskIfChanged()
+        TK = EditTask
+        Call setFTPFields()
+        m_FTPExtension = TK.DatFileExtension
+        tbcCSVRead.SelectedTab = tabFTPStatus
+        lsbFTPStatus.Items.Add("Test Task " & SelTask & " : " & TK.Name)
+        Try
+            If NGApp.DwnldDir.Length > 0 Then IO.Directory.CreateDirectory(NGApp.DwnldDir)
+            For Each sFile As String In ftpFileList()
+                If Not sFile.StartsWith(TK.DatFileName) Then Continue For
+                nFiles += 1
+                sLocalFile = IO.Path.Combine(NGApp.DwnldDir, sFile)
+                Using Response As Net.WebResponse = ftpRequest(sFile, Net.WebRequestMethods.Ftp.DownloadFile).GetResponse(),
+                      Output As IO.FileStream = IO.File.Create(sLocalFile)
+                    Response.GetResponseStream().CopyTo(Output)
+                End Using
+                lsbFTPStatus.Items.Add("Downloaded : " & sFile)
+                If TK.FBoxType = 1 AndAlso TK.DatFileRemove <> 0 Then
+                    ftpRequest(sFile, Net.WebRequestMethods.Ftp.DeleteFile).GetResponse().Close()
+                    lsbFTPStatus.Items.Add("Removed from the Server : " & sFile)
+                End If
+                TK.ReadCSVFileName = IO.Path.GetFileNameWithoutExtension(sFile)
+                If readDataFile(sLocalFile, TK) Then lsbFTPStatus.Items.Add("Report : " & TK.WriteOutFileName)
+                If TK.WriteError.Length > 0 Then lsbFTPStatus.Items.Add("Write Error : " & TK.WriteError)
+            Next
+            ' readDataFile has written the next index into the task file.
+            EditTask.WriteOutIndex = TK.WriteOutIndex
+            Task(SelTask).WriteOutIndex = TK.WriteOutIndex
+            If nFiles = 0 Then
+                lsbFTPStatus.Items.Add("No File " & TK.DatFileName & "*." & TK.DatFileExtension & " on the Server")
+            ElseIf TK.PostTaskEnabled <> 0 Then
+                Process.Start(TK.PostTaskExecutable, TK.PostTaskArguments)
+                lsbFTPStatus.Items.Add("Called : " & TK.PostTaskExecutable & " " & TK.PostTaskArguments)
+            End If
+        Catch ex As Exception
+            lsbFTPStatus.Items.Add("Test Task Error : " & ex.Message)
+        End Try
     End Sub
 End Class
