@@ -3,6 +3,17 @@ Partial Public Class TaskForm
 
     Public Sub New()
         InitializeComponent()
+        ' The navigator is bound to no data, and LoadTask sets its buttons and count. Mono's
+        ' BindingNavigator still resets them after each click on an item it handles, so it is
+        ' given none to handle.
+        TaskNavigator.MoveFirstItem = Nothing
+        TaskNavigator.MovePreviousItem = Nothing
+        TaskNavigator.MoveNextItem = Nothing
+        TaskNavigator.MoveLastItem = Nothing
+        TaskNavigator.AddNewItem = Nothing
+        TaskNavigator.DeleteItem = Nothing
+        ' The designer leaves 'Test the Selected Task' hidden; LoadMode enables it in edit mode.
+        btnTestTask.Visible = True
     End Sub
 
     Private Sub TaskForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
