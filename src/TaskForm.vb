@@ -583,7 +583,8 @@ Partial Public Class TaskForm
         End If
         '
         '*   Last HDLogFullRead last save found in .ini file ...
-        If gpbHDLog.Visible Then
+        ' The group shows for HD Log tasks; its Visible is still False while the window loads.
+        If EditTask.FBoxType = 0 Then
             txbHDLogNext.Text = Format(EditLast.HDLogFullRead, "dd.MM.yyyy - HH:mm:ss")
         End If
         '
@@ -894,6 +895,7 @@ Partial Public Class TaskForm
     Private Sub rbtFBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtHDLog.CheckedChanged, rbtLogToFile.CheckedChanged
         If rbtHDLog.Checked Then EditTask.FBoxType = 0 Else EditTask.FBoxType = 1
         Call setReadingMode()
+        Call NextReportTime()
     End Sub
 
     Private Sub Synchro_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbSynchro.CheckedChanged, cmbHDLogInterval.SelectedIndexChanged, cmbSynchroMonth.SelectedIndexChanged, cmbSynchroWeek.SelectedIndexChanged
@@ -962,7 +964,7 @@ Partial Public Class TaskForm
             For Each sFile As String In ftpFileList()
                 lsbFTPStatus.Items.Add(sFile)
             Next
-            lblFTPStatus.Text = "FTP Test OK : " & m_FTPServer & "/" & m_FTPDirectory
+            lblFTPStatus.Text = "FTP Test OK : " & m_FTPServer & " " & m_FTPDirectory
         Catch ex As Exception
             m_FTPError = ex.Message
             lblFTPStatus.Text = "FTP Test Failed : " & m_FTPError

@@ -63,6 +63,7 @@ Public Class TaskFormTests
             Form.rbtHDLog.Checked = True
             Assert.True(Form.gpbHDLog.Visible)
             Assert.True(Form.txbMaxFiles.Visible)
+            Assert.NotEqual("", Form.txbHDLogNext.Text)
             Assert.False(Form.ckbRemoveFile.Visible)
             Assert.StartsWith("HD Log", Form.lblAppTypeText.Text)
         End Using
