@@ -176,16 +176,10 @@ Module ReportFunctions
         SaveIni(sFile, data)
     End Sub
 
-    ''' <summary>
-    ''' Replaces a section of the task file with the "key=value" lines of sContent. An empty
-    ''' content removes the section.
-    ''' </summary>
+    ''' <summary>Removes a section of the task file: removeTask passes an empty content.</summary>
     Friend Sub WriteIniSection(ByVal sSection As String, ByVal sContent As String)
         Dim data As IniData = ReadIni(NGApp.StartFile)
         data.Sections.RemoveSection(sSection)
-        For Each sLine As String In sContent.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
-            IniSection(data, sSection)(sLine.Split("="c)(0).Trim) = sLine.Substring(sLine.IndexOf("=") + 1).Trim
-        Next
         SaveIni(NGApp.StartFile, data)
     End Sub
 

@@ -212,10 +212,7 @@ Namespace Microsoft.Office.Interop.Excel
             End Set
         End Property
 
-        Public Property Visible As XlSheetVisibility
-            Get
-                Return If(Owner.Book.IsSheetHidden(Index), 0, XlSheetVisibility.xlSheetVisible)
-            End Get
+        Public WriteOnly Property Visible As XlSheetVisibility
             Set(ByVal value As XlSheetVisibility)
                 Owner.Book.SetSheetHidden(Index, If(value = XlSheetVisibility.xlSheetVisible, SheetState.Visible, SheetState.Hidden))
             End Set
@@ -272,13 +269,10 @@ Namespace Microsoft.Office.Interop.Excel
         End Sub
 
         ''' <summary>
-        ''' The cell at (row, column) of the block. Setting it writes the value: a text that reads as
-        ''' a number in the current culture is stored as that number.
+        ''' Writes the cell at (row, column) of the block: a text that reads as a number in the
+        ''' current culture is stored as that number.
         ''' </summary>
-        Default Public Property Item(ByVal RowIndex As Object, ByVal ColumnIndex As Object) As Object
-            Get
-                Return New Range(Owner, R1 + CInt(RowIndex) - 1, C1 + CInt(ColumnIndex) - 1, R1 + CInt(RowIndex) - 1, C1 + CInt(ColumnIndex) - 1)
-            End Get
+        Default Public WriteOnly Property Item(ByVal RowIndex As Object, ByVal ColumnIndex As Object) As Object
             Set(ByVal value As Object)
                 Dim Number As Double
                 Dim Cell As ICell = GetCell(R1 + CInt(RowIndex) - 1, C1 + CInt(ColumnIndex) - 1)
