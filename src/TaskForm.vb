@@ -292,6 +292,7 @@ Partial Public Class TaskForm
             ' These are cleared first so that checking them later fires their CheckedChanged
             ' handlers, which set the dependent controls. A checkbox set to the value it already
             ' has raises no event.
+            ckbMakeBackup.Checked = False
             ckbOutFileCSVName.Checked = False
             ckbOutFileUseTemplate.Checked = False
             txbOutFileTemplate.Enabled = False
@@ -564,6 +565,8 @@ Partial Public Class TaskForm
         EditTask.SynchroMonth = CInt(cmbSynchroMonth.SelectedIndex) + 1
         EditTask.ReadSynchro = Convert.ToInt32(ckbSynchro.Checked)
         EditTask.HDLogFullReport = Convert.ToInt32(ckbFullReport.Checked)
+        ' The description shows the values just stored.
+        Call setReadingMode()
 
         ' reading on Power On
         NextSyncTime = setNextReadTime(EditTask, EditLast)

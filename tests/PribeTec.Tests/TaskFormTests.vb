@@ -11,6 +11,7 @@ Public Class TaskFormTests
             Form.cmbSeparator.SelectedIndex = 3
             Form.NextTask.PerformClick()
             Assert.Equal("Task 2 of 2", Form.TaskOfTasks.Text)
+            Assert.True(Form.txbLocalDir.Enabled)
         End Using
         ReadTaskFromFile(sFile)
         Assert.Equal(3, Task(1).DatFileSeparator)
@@ -60,6 +61,8 @@ Public Class TaskFormTests
         StartOnExample()
         Using Form As TaskForm = OpenForm()
             Assert.False(Form.gpbHDLog.Visible)
+            Form.ckbSynchro.Checked = True
+            Assert.EndsWith("from the last reading.", Form.lblReadingMode.Text)
             Form.rbtHDLog.Checked = True
             Assert.True(Form.gpbHDLog.Visible)
             Assert.True(Form.txbMaxFiles.Visible)
