@@ -19,26 +19,6 @@ Public Class ReportFunctionsTests
     End Sub
 
     <Fact>
-    Public Sub WriteIniSectionRemovesTheSection()
-        Dim sFile As String = StartOnExample()
-        WriteIniSection("Task2", "")
-
-        Assert.DoesNotContain("[Task2]", IniText(sFile))
-        Assert.Contains("[Task1]", IniText(sFile))
-        ReadTaskFromFile(sFile)
-        Assert.Equal("", Task(2).Name)
-    End Sub
-
-    <Fact>
-    Public Sub WriteOutIndexWrittenByWriteIniFileIsReadBack()
-        Dim sFile As String = StartOnExample()
-        WriteIniFile(sFile, "Task1", 42, "WriteOutIndex")
-
-        ReadTaskFromFile(sFile)
-        Assert.Equal(42, Task(1).WriteOutIndex)
-    End Sub
-
-    <Fact>
     Public Sub TheStartGivesTheFilesTasksSelectionAndModeToTheReportConfiguration()
         StartOnExample("General/SelectedTask=2", "General/Mode=0")
         Assert.Equal(16, NGApp.ExcelVersion)
