@@ -72,7 +72,7 @@ Partial Public Class TaskForm
         If NGApp.MaxTask = 1 Then Exit Sub
         If SelTask < NGApp.MaxTask Then
             Call saveTaskIfChanged()
-            SelTask = NGApp.MaxTask
+            SelTask = NGApp.Tasks
             Call LoadTask()
             Call LoadMode()
         End If
@@ -89,6 +89,7 @@ Partial Public Class TaskForm
     Private Sub DuplicateTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDuplicateTask.Click
         If NGApp.MaxTask = 1 Then Exit Sub
         If NGApp.Tasks < NGApp.MaxTask Then
+            Call saveTaskIfChanged()
             Call makeNewTask(True)
         End If
     End Sub
@@ -705,6 +706,7 @@ Partial Public Class TaskForm
         fbBrowse.Description = "Select a Backup Directory :"
         fbBrowse.ShowDialog()
         txbLocalDir.Text = fbBrowse.SelectedPath
+        fbBrowse.Dispose()
     End Sub
 
     Private Sub setCSVFileType()
@@ -775,6 +777,7 @@ Partial Public Class TaskForm
         fbBrowse.Description = "Select a Output Directory :"
         fbBrowse.ShowDialog()
         txbOutFileDir.Text = fbBrowse.SelectedPath
+        fbBrowse.Dispose()
     End Sub
 
     ''' <summary>
@@ -1016,6 +1019,7 @@ Partial Public Class TaskForm
                     lsbFTPStatus.Items.Add("Removed from the Server : " & sFile)
                 End If
                 TK.ReadCSVFileName = IO.Path.GetFileNameWithoutExtension(sFile)
+                TK.WriteError = ""
                 If readDataFile(sLocalFile, TK) Then lsbFTPStatus.Items.Add("Report : " & TK.WriteOutFileName)
                 If TK.WriteError.Length > 0 Then lsbFTPStatus.Items.Add("Write Error : " & TK.WriteError)
             Next
