@@ -56,6 +56,8 @@ Module ExcelModule
 
         Try
             Counter = -1
+            ' Only a workbook opened by this call is saved or closed below.
+            xlWorkBook = Nothing
             oReader = File.OpenText(sFile)
             ' An empty file writes nothing but is still archived or deleted below.
             If Not oReader.EndOfStream Then
@@ -75,6 +77,12 @@ Module ExcelModule
             End If
         Catch ex As Exception
             tracePribeTec("Read CSV File", "Reading File Error : " & ex.Message)
+            ' The source file stays in place, and the output is closed without saving.
+            TK.WriteAborted = True
+            TK.FatalError = True
+            TK.WriteError = "Reading File Error : " & ex.Message
+            If xlWorkBook IsNot Nothing Then StopExcel(TK, False)
+            Return False
         Finally
             If oReader IsNot Nothing Then
                 oReader.Close()
@@ -104,8 +112,9 @@ Module ExcelModule
                     tracePribeTec("Read CSV File", "Delete Error : " & ex.Message)
                 End Try
             End If
-            ' True is returned only when StopExcel succeeds; otherwise the result is False.
-            If StopExcel(TK, True) = True Then
+            ' True is returned only when StopExcel succeeds; otherwise the result is False. An empty
+            ' file opens no workbook, so nothing is saved for it.
+            If xlWorkBook IsNot Nothing AndAlso StopExcel(TK, True) = True Then
                 tracePribeTec("Read CSV File", "Close the Output file : " & TK.WriteOutFileName)
                 Return True
             End If
@@ -332,6 +341,8 @@ StartExcel:
 
             If Vertcal Then xlL += 1 Else xlC += 1
         Catch ex As Exception
+            ' A failed write reaches readDataFile, which keeps the source file.
+            Throw
         End Try
     End Sub
 
@@ -371,7 +382,11 @@ StartExcel:
                             xlWorkBook.ExportAsFixedFormat(Excel.XlFixedFormatType.xlTypePDF, TK.WriteOutFileNamePDF, xlQuality, IncludeDocProperties, IgnorePrintAreas, misValue, misValue, OpenAfterPublish, misValue)
 
                         End If
-                    Catch
+                    Catch ex As Exception
+                        ' A failed save or export is reported, and no report is registered below.
+                        TK.WriteAborted = True
+                        TK.FatalError = True
+                        TK.WriteError = ex.Message
                     End Try
 
                 Case Else
@@ -395,9 +410,10 @@ StartExcel:
         End Try
 
         Try 'delete the temporay File
-            ' This runs after Excel is released, whatever the save result, and records the output
-            ' as the latest report.
+            ' This runs after Excel is released. The temporary copy is deleted whatever the save
+            ' result, and the output is recorded as the latest report only when it was written.
             If TK.WriteTempFile Then File.Delete(TK.TemporaryFile)
+            If TK.WriteAborted Then Return False
             'AjoutNouveau Rapport
             addNewReportFile(TK.IniIndex, TK.WriteOutFileName)
             'LastReport
@@ -511,7 +527,7 @@ StartExcel:
 
     Friend Sub ExcelWithOLEDB(ByVal sFile As String)
         Dim command As OleDb.OleDbCommand
-        Dim connection As OleDb.OleDbConnection
+        Dim connection As OleDb.OleDbConnection = Nothing
         Dim connectionstring As String
 
         Try
@@ -530,6 +546,9 @@ StartExcel:
             connection.Close()
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            ' The connection is closed after a failed update too.
+            If connection IsNot Nothing Then connection.Close()
         End Try
     End Sub
 

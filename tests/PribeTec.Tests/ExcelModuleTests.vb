@@ -102,9 +102,37 @@ Public Class ExcelModuleTests
         Assert.Matches("Boiler_1_\d{8}_\d{6}\.csv$", Assert.Single(Backups))
         Assert.False(File.Exists(Path.Combine(NGApp.Directory, "Boiler_1.csv")))
 
-        WriteReport("1;2", "Task1/DatFileBackup=0")
-        Assert.False(File.Exists(Path.Combine(NGApp.Directory, "Boiler_1.csv")))
+        Dim TK As ReportFunctions.NG_Task = WriteReport("1;2", "Task1/DatFileBackup=0")
+        Dim sData As String = Path.Combine(NGApp.Directory, "Boiler_1.csv")
+        Assert.False(File.Exists(sData))
         Assert.False(Directory.Exists(Path.Combine(NGApp.Directory, "Backup")))
+
+        ' An empty file is deleted too, and the report before it stays as it was.
+        File.WriteAllText(sData, "")
+        Assert.False(readDataFile(sData, TK))
+        Assert.False(File.Exists(sData))
+        Assert.Equal("2", CellText(ReadBack(TK.WriteOutFileName).GetSheet("Data"), "C2"))
+    End Sub
+
+    <Fact>
+    Public Sub AFailedWriteKeepsTheSourceAndAFailedSaveRegistersNoReport()
+        Dim sFile As String = StartOnExample()
+        Dim sData As String = Path.Combine(NGApp.Directory, "Boiler_1.csv")
+        File.WriteAllText(sData, "1;2")
+        Dim TK As ReportFunctions.NG_Task = Task(1)
+        TK.ReadCSVFileName = "Boiler_1"
+        TK.OutFileSheet = "Boiler [C]"
+        Assert.False(readDataFile(sData, TK))
+        Assert.StartsWith("Reading File Error", TK.WriteError)
+        Assert.True(File.Exists(sData))
+        Assert.False(File.Exists(TK.WriteOutFileName))
+
+        ' The output name is taken by a folder, so the workbook cannot be saved.
+        TK.OutFileSheet = "Data"
+        Directory.CreateDirectory(TK.WriteOutFileName)
+        Assert.False(readDataFile(sData, TK))
+        Assert.NotEqual("", TK.WriteError)
+        Assert.DoesNotContain("LastReport", IniText(sFile))
     End Sub
 
     <Fact>
