@@ -1,4 +1,0 @@
-Partial Class TaskForm
-    Inherits System.Windows.Forms.Form
-
-End Class
