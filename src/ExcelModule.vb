@@ -14,7 +14,7 @@ Module ExcelModule
     Private xlSelSheet As Object
     Private misValue As Object = System.Reflection.Missing.Value
     Private xlFileName As String
-    Private Vertcal As Boolean = True
+    Private Vertical As Boolean = True
     Private xlL, xlC As Integer
     Private xlLMax As Integer
     Private xlCMax As Integer
@@ -293,7 +293,7 @@ StartExcel:
                 sCellL = TK.OutFileStartCell.Substring(I)
                 xlL = CInt(sCellL) 'Line Number
             End If
-            If TK.OutFileOrientation = 0 Then Vertcal = True Else Vertcal = False 'define the writing orientation
+            If TK.OutFileOrientation = 0 Then Vertical = True Else Vertical = False 'define the writing orientation
 
         Catch ex As Exception
             ' An unreadable start cell falls back to A1 and reports the error in WriteError.
@@ -312,34 +312,34 @@ StartExcel:
     Friend Sub WriteCell(ByVal sValues As String, ByVal separator As Integer)
         Dim S As String()
         Dim sValue As String
-        Dim TAB As String
+        Dim sSeparator As String
         Dim C, L As Integer
         If IsNothing(xlWorkSheet) = True Then Exit Sub
 
         Select Case separator
-            Case 0 : TAB = ";"
-            Case 1 : TAB = ","
-            Case 2 : TAB = " "
-            Case 3 : TAB = vbTab
-            Case Else : TAB = ";"
+            Case 0 : sSeparator = ";"
+            Case 1 : sSeparator = ","
+            Case 2 : sSeparator = " "
+            Case 3 : sSeparator = vbTab
+            Case Else : sSeparator = ";"
         End Select
 
         Try
 
             C = xlC : L = xlL   'start cell
-            S = sValues.Split(TAB)
+            S = sValues.Split(sSeparator)
             For Each sValue In S
                 ' In demo mode, values outside the window become "Demo limit". Row 1 is always
                 ' written as read.
                 If NGApp.LicenceDemo = True AndAlso L > 1 AndAlso (L > xlLMax Or C > xlCMax) Then sValue = "Demo limit"
                 xlWorkSheet.Cells(L, C) = sValue
-                ' When Vertcal is True, one input line fills a row left to right and the next line
+                ' When Vertical is True, one input line fills a row left to right and the next line
                 ' starts one row down. Otherwise each line fills a column and the next line starts
                 ' one column to the right.
-                If Vertcal Then C += 1 Else L += 1
+                If Vertical Then C += 1 Else L += 1
             Next
 
-            If Vertcal Then xlL += 1 Else xlC += 1
+            If Vertical Then xlL += 1 Else xlC += 1
         Catch ex As Exception
             ' A failed write reaches readDataFile, which keeps the source file.
             Throw
