@@ -331,13 +331,13 @@ Partial Public Class TaskForm
             '
             '* Load Task/PCD Datfile Parameters ...
             txbFileName.Text = EditTask.DatFileName
-            cmbFileExtended.SelectedIndex = CInt(EditTask.DatFileExtended)
+            cmbFileExtended.SelectedIndex = EditTask.DatFileExtended
             ' A stored extension that is not in the list is appended and selected, so the saved
             ' value is still shown.
             cmbFileExtension.SelectedIndex = -1
             For i = 0 To cmbFileExtension.Items.Count - 1
                 If cmbFileExtension.Items.Item(i).ToString.CompareTo(EditTask.DatFileExtension) = 0 Then
-                    cmbFileExtension.SelectedIndex = CInt(i)
+                    cmbFileExtension.SelectedIndex = i
                     Exit For
                 End If
             Next i
@@ -563,7 +563,7 @@ Partial Public Class TaskForm
         EditTask.SynchroWeek = cmbSynchroWeek.SelectedIndex
         If cmbSynchroMonth.SelectedIndex < 0 Then cmbSynchroMonth.SelectedIndex = 0
         ' The month is stored from 1 (January), as LoadTask reads it.
-        EditTask.SynchroMonth = CInt(cmbSynchroMonth.SelectedIndex) + 1
+        EditTask.SynchroMonth = cmbSynchroMonth.SelectedIndex + 1
         EditTask.ReadSynchro = Convert.ToInt32(ckbSynchro.Checked)
         EditTask.HDLogFullReport = Convert.ToInt32(ckbFullReport.Checked)
         ' The description shows the values just stored.
