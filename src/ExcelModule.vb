@@ -450,7 +450,6 @@ StartExcel:
     ''' then saves over the file. The totals are column sums, for example 80+78+82+75=315.
     ''' </summary>
     Friend Sub ExcelFormatTest(ByVal sFileName As String, ByVal sSheet As String)
-        Dim misValue As Object = System.Reflection.Missing.Value
         Dim Range As Excel.Range
 
         xlApp = New Excel.ApplicationClass
